@@ -106,13 +106,19 @@ Public Class Form1
         Dim Data(512) As Byte
         Dim DataLen(1) As Integer
         Dim m As Match
-        Addr = Convert.ToInt32(TextBox_Addr.Text, 16)
-        Cmd = Convert.ToInt32(TextBox_Cmd.Text, 16)
-        TimeOut = TextBox_TimeOut.Text
+        Try
+            Addr = Convert.ToInt32(TextBox_Addr.Text, 16)
+            Cmd = Convert.ToInt32(TextBox_Cmd.Text, 16)
+            TimeOut = TextBox_TimeOut.Text
+        Catch ex As Exception
+            TextBox_Result.Text = ex.Message
+            Exit Sub
+        End Try
         i = 0
         ' Takes each pair of hex digits and skips anything else, so "01 a2,FF" sends 3 bytes and a
         ' lone trailing digit is dropped.
         For Each m In Regex.Matches(TextBox_Data.Text, "(?i)[\da-f]{2}")
+            If i > UBound(Data) Then ReDim Preserve Data(i)
             Data(i) = Byte.Parse(m.Value, NumberStyles.HexNumber)
             i = i + 1
         Next

@@ -101,6 +101,9 @@ Public Class Form1Tests
         Click("Button_Open")
         Assert.Equal("Success", Execute("01 a2,FF 3"))
         Assert.Equal("01 A2 FF ", Shown("TextBox_Resp"))
+        ' A field that doesn't parse is shown in Result, not thrown.
+        Find(Of TextBox)("TextBox_Addr").Text = "G1"
+        Assert.NotEqual("Success", Execute("01"))
         Click("Button_Close")
     End Sub
 
